@@ -1,0 +1,7 @@
+Partial Class LoginDataSet
+
+    Partial Class LogiDataTable
+
+    End Class
+
+End Class
