@@ -11,6 +11,7 @@ Public Class Form1
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.LogiTableAdapter.Fill(Me.LoginDataSet.Logi)
         LogiBindingSource.AddNew()
+        LogiBindingSource.MoveLast()
         LoginForm1.Hide()
     End Sub
 
@@ -18,11 +19,13 @@ Public Class Form1
         hashedPassword = md5Hasher.ComputeHash(encoder.GetBytes(HasloTextBox.Text))
         harsh = Convert.ToBase64String(hashedPassword)
         HasloTextBox.Text = harsh
+        HasloTextBox.DataBindings("Text").WriteValue()
         LogiBindingSource.EndEdit()
         Me.TableAdapterManager.UpdateAll(Me.LoginDataSet)
         Me.LogiTableAdapter.Update(Me.LoginDataSet.Logi)
         MsgBox("Dodano nowego użytkownika")
         LogiBindingSource.AddNew()
+        LogiBindingSource.MoveLast()
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click

@@ -34,7 +34,7 @@ Public Class ProgramTests
     End Sub
 
     ' Starts the program and takes one step a tick once its login window is up. Returns whether the program then
-    ' ended by itself; a step that fails ends it and fails the test.
+    ' ended by itself; a step that fails ends it and fails the test. Windows left open go, as with the program's process.
     Private Function RunProgram(ParamArray steps() As Action) As Boolean
         Dim taken As Integer = 0
         Dim ended As Boolean = True
@@ -61,6 +61,9 @@ Public Class ProgramTests
         Login_form.My.MyApplication.Main(New String() {})
         stepper.Stop()
         closer.Stop()
+        For Each window As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+            window.Dispose()
+        Next
         If failure IsNot Nothing Then Throw New Exception("A step failed", failure)
         Return ended
     End Function
@@ -70,6 +73,18 @@ Public Class ProgramTests
         window.UsernameTextBox.Text = login
         window.PasswordTextBox.Text = password
         window.OK.PerformClick()
+    End Sub
+
+    Private Shared Sub Register(account As String, password As String, role As String)
+        Dim window As Form1 = Login_form.My.MyProject.Forms.Form1
+        window.LoginTextBox.Focus()
+        window.LoginTextBox.Text = account
+        window.HasloTextBox.Focus()
+        window.HasloTextBox.Text = password
+        window.TypUzytkownikaComboBox.Focus()
+        window.TypUzytkownikaComboBox.Text = role
+        window.Button1.Focus()
+        window.Button1.PerformClick()
     End Sub
 
     Private Shared Function OpenWindows() As String()
@@ -109,6 +124,31 @@ Public Class ProgramTests
                                    Assert.Equal({"LoginForm1"}, OpenWindows())
                                    Login_form.My.MyProject.Forms.LoginForm1.Cancel.PerformClick()
                                End Sub))
+    End Sub
+
+    <Fact>
+    Public Sub RegistersUsersWhoThenLogInWithTheirRoles()
+        Assert.True(RunProgram(Sub() LogIn("admin", "admin"),
+                               Sub() Login_form.My.MyProject.Forms.Form2.Button1.PerformClick(),
+                               Sub() Register("ewa", "ewa1", "Admin"),
+                               Sub() Register("olek", "olek1", "User"),
+                               Sub()
+                                   Assert.Equal({"Witaj SuperAdmin", "Dodano nowego użytkownika", "Dodano nowego użytkownika"}, messages)
+                                   Assert.Equal("", Login_form.My.MyProject.Forms.Form1.LoginTextBox.Text)
+                                   Login_form.My.MyProject.Forms.Form1.Button2.PerformClick()
+                                   Assert.True(Login_form.My.MyProject.Forms.Form2.Visible)
+                                   Login_form.My.MyProject.Forms.Form2.Close()
+                               End Sub))
+        Dim table As LoginDataSet.LogiDataTable = New LogiTableAdapter().GetData()
+        Assert.Equal({"admin", "ania", "ewa", "jan", "olek"}, table.Select(Function(row) row.Login).OrderBy(Function(name) name))
+        For Each account In {({"ewa", "ewa1", "Admin"}), ({"olek", "olek1", "User"})}
+            Assert.Equal({Hash(account(1)), account(2)}, {table.FindByLogin(account(0)).Haslo, table.FindByLogin(account(0)).TypUzytkownika})
+            Assert.True(RunProgram(Sub() LogIn(account(0), account(1)),
+                                   Sub()
+                                       Assert.Equal(account(2), Login_form.My.MyProject.Forms.Form2.Label1.Text)
+                                       Login_form.My.MyProject.Forms.Form2.Close()
+                                   End Sub))
+        Next
     End Sub
 
 End Class
