@@ -3,7 +3,7 @@ Imports System.Text
 
 Public Class Form1
 
-    Dim md5Hasher As New MD5CryptoServiceProvider()
+    Dim saltGenerator As New RNGCryptoServiceProvider()
     Dim hashedPassword As Byte()
     Dim encoder As New UTF8Encoding()
     Public harsh As String
@@ -16,8 +16,10 @@ Public Class Form1
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        hashedPassword = md5Hasher.ComputeHash(encoder.GetBytes(HasloTextBox.Text))
-        harsh = Convert.ToBase64String(hashedPassword)
+        Dim salt(15) As Byte
+        saltGenerator.GetBytes(salt)
+        hashedPassword = New Rfc2898DeriveBytes(encoder.GetBytes(HasloTextBox.Text), salt, 100000, HashAlgorithmName.SHA256).GetBytes(32)
+        harsh = Convert.ToBase64String(salt) & ":" & Convert.ToBase64String(hashedPassword)
         HasloTextBox.Text = harsh
         HasloTextBox.DataBindings("Text").WriteValue()
         LogiBindingSource.EndEdit()

@@ -131,7 +131,7 @@ Public Class ProgramTests
         Assert.True(RunProgram(Sub() LogIn("admin", "admin"),
                                Sub() Login_form.My.MyProject.Forms.Form2.Button1.PerformClick(),
                                Sub() Register("ewa", "ewa1", "Admin"),
-                               Sub() Register("olek", "olek1", "User"),
+                               Sub() Register("olek", "ewa1", "User"),
                                Sub()
                                    Assert.Equal({"Witaj SuperAdmin", "Dodano nowego użytkownika", "Dodano nowego użytkownika"}, messages)
                                    Assert.Equal("", Login_form.My.MyProject.Forms.Form1.LoginTextBox.Text)
@@ -141,8 +141,11 @@ Public Class ProgramTests
                                End Sub))
         Dim table As LoginDataSet.LogiDataTable = New LogiTableAdapter().GetData()
         Assert.Equal({"admin", "ania", "ewa", "jan", "olek"}, table.Select(Function(row) row.Login).OrderBy(Function(name) name))
-        For Each account In {({"ewa", "ewa1", "Admin"}), ({"olek", "olek1", "User"})}
-            Assert.Equal({Hash(account(1)), account(2)}, {table.FindByLogin(account(0)).Haslo, table.FindByLogin(account(0)).TypUzytkownika})
+        ' The same password is stored salted, as "salt:hash", and so differently for each account.
+        Assert.NotEqual(table.FindByLogin("ewa").Haslo, table.FindByLogin("olek").Haslo)
+        For Each account In {({"ewa", "ewa1", "Admin"}), ({"olek", "ewa1", "User"})}
+            Assert.Matches("^[A-Za-z0-9+/]{22}==:[A-Za-z0-9+/]{43}=$", table.FindByLogin(account(0)).Haslo)
+            Assert.Equal(account(2), table.FindByLogin(account(0)).TypUzytkownika)
             Assert.True(RunProgram(Sub() LogIn(account(0), account(1)),
                                    Sub()
                                        Assert.Equal(account(2), Login_form.My.MyProject.Forms.Form2.Label1.Text)
