@@ -6,7 +6,7 @@ Public Class Form1
     Dim saltGenerator As New RNGCryptoServiceProvider()
     Dim hashedPassword As Byte()
     Dim encoder As New UTF8Encoding()
-    Public harsh As String
+    Public hash As String
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.LogiTableAdapter.Fill(Me.LoginDataSet.Logi)
@@ -19,8 +19,8 @@ Public Class Form1
         Dim salt(15) As Byte
         saltGenerator.GetBytes(salt)
         hashedPassword = New Rfc2898DeriveBytes(encoder.GetBytes(HasloTextBox.Text), salt, 100000, HashAlgorithmName.SHA256).GetBytes(32)
-        harsh = Convert.ToBase64String(salt) & ":" & Convert.ToBase64String(hashedPassword)
-        HasloTextBox.Text = harsh
+        hash = Convert.ToBase64String(salt) & ":" & Convert.ToBase64String(hashedPassword)
+        HasloTextBox.Text = hash
         HasloTextBox.DataBindings("Text").WriteValue()
         LogiBindingSource.EndEdit()
         Me.TableAdapterManager.UpdateAll(Me.LoginDataSet)
